@@ -232,9 +232,9 @@ Public Class MyLibClass
         If ((Trim(HexString) <> "00") And (Val(Trim(HexString)) = 0)) Then
             If (Trim(HexString) <> "") Then
                 For i = 1 To HexString.Length
-                    If (Val(Left(HexString, 1)) = 0.0) Then
+                    If (Val(Mid(HexString, i, 1)) = 0.0) And (Mid(HexString, i, 1) <> "0") Then
                         ' Only uppercase A to F (ASCII 65 to 70) pass the letter check.
-                        If ((Asc(Left(HexString, 1)) < 65) Or (Asc(Left(HexString, 1)) > 70)) Then
+                        If ((Asc(Mid(HexString, i, 1)) < 65) Or (Asc(Mid(HexString, i, 1)) > 70)) Then
                             valid = False
                         End If
                     End If

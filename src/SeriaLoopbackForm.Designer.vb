@@ -104,7 +104,6 @@ Partial Class SeriaLoopbackForm
         '
         'SP
         '
-        Me.SP.ReceivedBytesThreshold = 1024
         '
         'lblBaud0
         '

@@ -190,7 +190,7 @@ Public Class SeriaLoopbackForm
                     ' send data and wait for it to be received
                     If stopTest Then Exit For
                     ' Discard stale input so the compare sees only the burst sent next.
-                    If SP.IsOpen Then SP.ReadExisting()
+                    If SP.IsOpen Then If SP.BytesToRead > 0 Then SP.ReadExisting()
                     If SP.IsOpen Then SP.Write(mySendBytes, 0, avgCount)
                     startTime = Now
                     secondsToWait = startTime.ToOADate
