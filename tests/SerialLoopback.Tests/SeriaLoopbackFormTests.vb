@@ -75,6 +75,20 @@ Public Class SeriaLoopbackFormTests
         Return title
     End Function
 
+    ' Reads a row's "errors / bytes".
+    Private Function CountsOf(ByVal counts As Label) As Long()
+        Dim match = Regex.Match(counts.Text, "^(\d+) / (\d+)$")
+        Assert.True(match.Success, counts.Text)
+        Return {CLng(match.Groups(1).Value), CLng(match.Groups(2).Value)}
+    End Function
+
+    Private Sub AssertBars(ByVal width As Integer, ByVal colour As Color)
+        For Each bar In Bars()
+            Assert.Equal(width, bar.Width)
+            Assert.Equal(colour, bar.BackColor)
+        Next
+    End Sub
+
     Private Sub AssertIdle()
         Assert.Equal("Start Test", form.btnStart.Text)
         Assert.True(form.cboPort.Enabled)
@@ -117,14 +131,11 @@ Public Class SeriaLoopbackFormTests
         RunTestUntilCounted(LoopbackPort)
 
         For Each counts In ErrorLabels()
-            Dim match = Regex.Match(counts.Text, "^0 / (\d+)$")
-            Assert.True(match.Success, counts.Text)
-            Assert.True(CLng(match.Groups(1).Value) > 0)
+            Dim errorsAndBytes = CountsOf(counts)
+            Assert.Equal(0, errorsAndBytes(0))
+            Assert.True(errorsAndBytes(1) > 0, counts.Text)
         Next
-        For Each bar In Bars()
-            Assert.Equal(215, bar.Width)
-            Assert.Equal(Color.Lime, bar.BackColor)
-        Next
+        AssertBars(215, Color.Lime)
         AssertIdle()
     End Sub
 
@@ -133,14 +144,10 @@ Public Class SeriaLoopbackFormTests
         RunTestUntilCounted(UnpluggedPort)
 
         For Each counts In ErrorLabels()
-            Dim match = Regex.Match(counts.Text, "^(\d+) / (\d+)$")
-            Assert.True(match.Success, counts.Text)
-            Assert.True(CLng(match.Groups(1).Value) > 0.9 * CLng(match.Groups(2).Value), counts.Text)
+            Dim errorsAndBytes = CountsOf(counts)
+            Assert.True(errorsAndBytes(0) > 0.9 * errorsAndBytes(1), counts.Text)
         Next
-        For Each bar In Bars()
-            Assert.Equal(4, bar.Width)
-            Assert.Equal(Color.Red, bar.BackColor)
-        Next
+        AssertBars(4, Color.Red)
         AssertIdle()
     End Sub
 
