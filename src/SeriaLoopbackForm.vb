@@ -176,7 +176,7 @@ Public Class SeriaLoopbackForm
 
                 ' Each slot sends avgCount bytes per pass, so the shared byte total grows once per
                 ' pass, at the first slot.
-                If index = 0 Then totalByteCount += 10
+                If index = 0 Then totalByteCount += avgCount
 
                 If SP.IsOpen Then
 
@@ -233,8 +233,8 @@ Public Class SeriaLoopbackForm
                     ' Average errors per burst over the last avgCount passes, rounded to a whole
                     ' byte; e.g. 15 errors over 10 passes gives 1.5, stored as 2, so quality is
                     ' 100 * (1 - 2 / 10) = 80%.
-                    messageSize = messageSize / 10
-                    If qualityFlag Then SetQuality(index, 100 * (1 - messageSize / 10))
+                    messageSize = messageSize / avgCount
+                    If qualityFlag Then SetQuality(index, 100 * (1 - messageSize / avgCount))
 
                     If stopTest Then Exit For
 
