@@ -137,9 +137,9 @@ Public Class SeriaLoopbackForm
         ' The send buffer holds one burst of avgCount bytes, matching the write and compare loops.
         Dim mySendBytes(avgCount - 1) As Byte
         Dim myReceiveBytes(999) As Byte
-        Dim messageSize As Integer
-        Dim waitIndex As Integer
-        Dim secondsToWait As Double
+        Dim burstErrors As Integer
+        Dim i As Integer
+        Dim startOADate As Double
         Dim startTime As Date
         Dim qualityFlag As Boolean
 
@@ -183,8 +183,8 @@ Public Class SeriaLoopbackForm
                     ' build list of bytes to send
                     If stopTest Then Exit For
 
-                    For waitIndex = 0 To avgCount - 1
-                        mySendBytes(waitIndex) = 255 * Rnd()
+                    For i = 0 To avgCount - 1
+                        mySendBytes(i) = 255 * Rnd()
                     Next
 
                     ' send data and wait for it to be received
@@ -193,7 +193,7 @@ Public Class SeriaLoopbackForm
                     If SP.IsOpen Then If SP.BytesToRead > 0 Then SP.ReadExisting()
                     If SP.IsOpen Then SP.Write(mySendBytes, 0, avgCount)
                     startTime = Now
-                    secondsToWait = startTime.ToOADate
+                    startOADate = startTime.ToOADate
                     If stopTest Then Exit For
 
                     If SP.IsOpen Then
@@ -201,7 +201,7 @@ Public Class SeriaLoopbackForm
                         ' The limit is in OLE Automation days, so 0.1 / 24 / 60 / 60 is 0.1
                         ' second; the wait ends early once a full burst of avgCount bytes has
                         ' arrived.
-                        Do While SP.BytesToRead < avgCount And Now.ToOADate - secondsToWait < (0.1 / 24 / 60 / 60)
+                        Do While SP.BytesToRead < avgCount And Now.ToOADate - startOADate < (0.1 / 24 / 60 / 60)
                             Application.DoEvents()
                         Loop
 
@@ -217,24 +217,24 @@ Public Class SeriaLoopbackForm
                     If stopTest Then Exit For
 
                     ' count bytes
-                    messageSize = 0
-                    For waitIndex = 0 To avgCount - 1
-                        If myReceiveBytes(waitIndex) <> mySendBytes(waitIndex) Then messageSize += 1
+                    burstErrors = 0
+                    For i = 0 To avgCount - 1
+                        If myReceiveBytes(i) <> mySendBytes(i) Then burstErrors += 1
                     Next
 
 
                     ' count errors
-                    errorCount(index, avgIndex) = messageSize
-                    totalErrorCount(index) += messageSize
-                    messageSize = 0
-                    For waitIndex = 0 To avgCount - 1
-                        messageSize += errorCount(index, waitIndex)
+                    errorCount(index, avgIndex) = burstErrors
+                    totalErrorCount(index) += burstErrors
+                    burstErrors = 0
+                    For i = 0 To avgCount - 1
+                        burstErrors += errorCount(index, i)
                     Next
                     ' Average errors per burst over the last avgCount passes, rounded to a whole
                     ' byte; e.g. 15 errors over 10 passes gives 1.5, stored as 2, so quality is
                     ' 100 * (1 - 2 / 10) = 80%.
-                    messageSize = messageSize / avgCount
-                    If qualityFlag Then SetQuality(index, 100 * (1 - messageSize / avgCount))
+                    burstErrors = burstErrors / avgCount
+                    If qualityFlag Then SetQuality(index, 100 * (1 - burstErrors / avgCount))
 
                     If stopTest Then Exit For
 
