@@ -157,19 +157,19 @@ Public Class MyLibClass
     Public Function DecToBin(ByVal DecValue As Object, Optional ByVal BitCount As Integer = 0) As String
 
         Dim Bin_Value As String
-        Dim vHex As Object
+        Dim remaining As Object
 
         Bin_Value = ""
         DecValue = CDec(DecValue)
-        vHex = CDec(Math.Abs(DecValue))
+        remaining = Math.Abs(DecValue)
 
         ' Scans bits 95 down to 0 on the magnitude and skips leading zeros, so 0 yields an empty
         ' string unless BitCount pads it.
         For i = 95 To 0 Step -1
 
-            If (vHex / (2.0 ^ i) >= 1) Then
+            If (remaining / (2.0 ^ i) >= 1) Then
                 Bin_Value = Bin_Value & "1"
-                vHex = vHex - (2.0 ^ i)
+                remaining = remaining - (2.0 ^ i)
             Else
                 If (Trim(Bin_Value) <> "") Then Bin_Value = Bin_Value & "0"
             End If
@@ -219,9 +219,7 @@ Public Class MyLibClass
     End Function
 
     Public Function BinToHex(ByVal BinString As String) As String
-        Dim Value As String
-        Value = Hex(Val(BinToDec(BinString)))
-        BinToHex = Value
+        BinToHex = Hex(Val(BinToDec(BinString)))
     End Function
 
 
